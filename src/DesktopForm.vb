@@ -88,6 +88,7 @@ Public Class DesktopForm
                     ' Screen height is split around the 4-pixel black Label1 divider: with height
                     ' 1080 the top page is 538 tall, the divider starts at 540 and the bottom page
                     ' at 542.
+                    WebBrowser1.Location = New System.Drawing.Point(0, 0)
                     WebBrowser1.Size = New System.Drawing.Size(cmdaddress(3), CDbl(height) / 2 - 2)
                     WebBrowser1.Navigate(cmdaddress(1))
                     Label1.Text = ""
