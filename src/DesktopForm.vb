@@ -8,8 +8,7 @@ Public Class DesktopForm
 
     Public Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim cmdaddress As Array = System.Environment.GetCommandLineArgs()
-            mains(cmdaddress)
+            mains(System.Environment.GetCommandLineArgs())
             Exit Sub
         Catch ex As Exception
             MsgBox("Form1_Load" & ex.Message)
