@@ -44,7 +44,6 @@ Public Class DesktopForm
         End Try
     End Sub
     Public Sub Form1_Load2()
-        Dim doithiddedskin As Boolean = True
         Dim width, height As String
         Try
             width = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width.ToString
@@ -71,7 +70,7 @@ Public Class DesktopForm
                 Catch ex As Exception
                     MsgBox("Single" & ex.Message)
                 End Try
-            ElseIf dual = doithiddedskin Then
+            ElseIf dual = True Then
                 Try
                     If cmdaddress(4) = 0 Then
                         UpdateTimer1.Stop()
