@@ -20,7 +20,7 @@ Public Class DesktopForm
             ' Four elements (path, page, width, minutes) is the shortest valid form; fewer shows
             ' the usage text and exits.
             If cmdaddress.Length <= 3 Then
-                MsgBox("Example: Activedesktop.exe news.example 400 10" & vbNewLine & vbNewLine & "OR" & vbNewLine & vbNewLine & "Activedesktop.exe news.example www.google.com 400 10" & vbNewLine & vbNewLine & "400 is the width of the window. 10 is update interval in minutes(0 = disabled update)" & vbNewLine & vbNewLine & "Version " & Mid(Me.ProductVersion.ToString, 1, 3))
+                MsgBox("Example: Activedesktop.exe news.example 400 10" & vbNewLine & vbNewLine & "OR" & vbNewLine & vbNewLine & "Activedesktop.exe news.example www.google.com 400 10" & vbNewLine & vbNewLine & "400 is the width of the window. 10 is update interval in minutes(0 = disabled update)" & vbNewLine & vbNewLine & "Version " & Mid(Me.ProductVersion, 1, 3))
                 Application.Exit()
             Else
                 Try
@@ -44,10 +44,10 @@ Public Class DesktopForm
         End Try
     End Sub
     Public Sub Form1_Load2()
-        Dim width, height As String
+        Dim width, height As Integer
         Try
-            width = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width.ToString
-            height = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height.ToString
+            width = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+            height = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
             If dual = False Then
                 Try
                     If cmdaddress(3) = 0 Then
@@ -62,7 +62,7 @@ Public Class DesktopForm
                     ' 400 gives x = 1520.
                     Dim x_pos As Integer = width - cmdaddress(2)
                     Me.Location = New System.Drawing.Point(x_pos, 0)
-                    Me.Size = New System.Drawing.Size(cmdaddress(2), CDbl(height) - 40)
+                    Me.Size = New System.Drawing.Size(cmdaddress(2), height - 40)
                     WebBrowser1.Location = New System.Drawing.Point(0, 0)
                     WebBrowser1.Size = New System.Drawing.Size(cmdaddress(2), height)
                     WebBrowser1.Navigate(cmdaddress(1))
@@ -87,13 +87,13 @@ Public Class DesktopForm
                     ' 1080 the top page is 538 tall, the divider starts at 540 and the bottom page
                     ' at 542.
                     WebBrowser1.Location = New System.Drawing.Point(0, 0)
-                    WebBrowser1.Size = New System.Drawing.Size(cmdaddress(3), CDbl(height) / 2 - 2)
+                    WebBrowser1.Size = New System.Drawing.Size(cmdaddress(3), height / 2 - 2)
                     WebBrowser1.Navigate(cmdaddress(1))
                     Label1.Text = ""
-                    Label1.Location = New System.Drawing.Point(0, CDbl(height) / 2)
+                    Label1.Location = New System.Drawing.Point(0, height / 2)
                     Label1.Size = New System.Drawing.Size(cmdaddress(3), 4)
-                    WebBrowser2.Location = New System.Drawing.Point(0, CDbl(height) / 2 + 2)
-                    WebBrowser2.Size = New System.Drawing.Size(cmdaddress(3), CDbl(height) / 2 + 2)
+                    WebBrowser2.Location = New System.Drawing.Point(0, height / 2 + 2)
+                    WebBrowser2.Size = New System.Drawing.Size(cmdaddress(3), height / 2 + 2)
 
                     WebBrowser2.Navigate(cmdaddress(2))
 
